@@ -1,0 +1,139 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class LicenseForm
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.CancelButton = New System.Windows.Forms.Button()
+        Me.LicensePage = New System.Windows.Forms.TabPage()
+        Me.InfoLabel = New System.Windows.Forms.Label()
+        Me.ClearButton = New System.Windows.Forms.Button()
+        Me.SaveButton = New System.Windows.Forms.Button()
+        Me.KeyTextBox = New System.Windows.Forms.TextBox()
+        Me.KeyLabel = New System.Windows.Forms.Label()
+        Me.MainTabs = New System.Windows.Forms.TabControl()
+        Me.LicensePage.SuspendLayout()
+        Me.MainTabs.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'CancelButton
+        '
+        Me.CancelButton.Location = New System.Drawing.Point(230, 220)
+        Me.CancelButton.Name = "OK"
+        Me.CancelButton.Size = New System.Drawing.Size(144, 30)
+        Me.CancelButton.TabIndex = 1
+        Me.CancelButton.Text = "閉じる"
+        Me.CancelButton.UseVisualStyleBackColor = True
+        '
+        'LicensePage
+        '
+        Me.LicensePage.Controls.Add(Me.InfoLabel)
+        Me.LicensePage.Controls.Add(Me.ClearButton)
+        Me.LicensePage.Controls.Add(Me.SaveButton)
+        Me.LicensePage.Controls.Add(Me.KeyTextBox)
+        Me.LicensePage.Controls.Add(Me.KeyLabel)
+        Me.LicensePage.Location = New System.Drawing.Point(4, 22)
+        Me.LicensePage.Name = "u66e6u65b9u9762"
+        Me.LicensePage.Padding = New System.Windows.Forms.Padding(3)
+        Me.LicensePage.Size = New System.Drawing.Size(365, 175)
+        Me.LicensePage.TabIndex = 0
+        Me.LicensePage.Text = "常時有効"
+        Me.LicensePage.UseVisualStyleBackColor = True
+        '
+        'InfoLabel
+        '
+        Me.InfoLabel.BackColor = Global.System.Drawing.SystemColors.Info
+        Me.InfoLabel.BorderStyle = Global.System.Windows.Forms.BorderStyle.FixedSingle
+        Me.InfoLabel.Location = New System.Drawing.Point(6, 71)
+        Me.InfoLabel.Name = "u5099u8003u60c5u5831"
+        Me.InfoLabel.Padding = New Global.System.Windows.Forms.Padding(2)
+        Me.InfoLabel.Size = New System.Drawing.Size(351, 55)
+        Me.InfoLabel.TabIndex = 4
+        Me.InfoLabel.Text = ""
+        '
+        'ClearButton
+        '
+        Me.ClearButton.Location = New System.Drawing.Point(55, 139)
+        Me.ClearButton.Name = "u30c7u30d5u30a9u30ebu30c8u306bu623bu3059"
+        Me.ClearButton.Size = New System.Drawing.Size(146, 30)
+        Me.ClearButton.TabIndex = 3
+        Me.ClearButton.Text = "設定を削除する"
+        Me.ClearButton.UseVisualStyleBackColor = True
+        '
+        'SaveButton
+        '
+        Me.SaveButton.Location = New System.Drawing.Point(213, 139)
+        Me.SaveButton.Name = "u30d5u30a9u30ebu30c0u30e83"
+        Me.SaveButton.Size = New System.Drawing.Size(146, 30)
+        Me.SaveButton.TabIndex = 2
+        Me.SaveButton.Text = "設定する(&S)"
+        Me.SaveButton.UseVisualStyleBackColor = True
+        '
+        'KeyTextBox
+        '
+        Me.KeyTextBox.Location = New System.Drawing.Point(6, 45)
+        Me.KeyTextBox.Name = "u30c6u30adu30b9u30c8u30dcu30c3u30af"
+        Me.KeyTextBox.Size = New System.Drawing.Size(351, 19)
+        Me.KeyTextBox.TabIndex = 1
+        '
+        'KeyLabel
+        '
+        Me.KeyLabel.AutoSize = True
+        Me.KeyLabel.Location = New System.Drawing.Point(6, 30)
+        Me.KeyLabel.Name = "u30e9u30d9u30eb2"
+        Me.KeyLabel.Size = New System.Drawing.Size(70, 12)
+        Me.KeyLabel.TabIndex = 0
+        Me.KeyLabel.Text = "ライセンスキー"
+        '
+        'MainTabs
+        '
+        Me.MainTabs.Controls.Add(Me.LicensePage)
+        Me.MainTabs.Location = New System.Drawing.Point(13, 13)
+        Me.MainTabs.Name = "u30bfu30d6u30b3u30f3u30c8u30edu30fcu30eb1"
+        Me.MainTabs.SelectedIndex = 0
+        Me.MainTabs.Size = New System.Drawing.Size(373, 201)
+        Me.MainTabs.TabIndex = 0
+        '
+        'LicenseForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(398, 262)
+        Me.Controls.Add(Me.CancelButton)
+        Me.Controls.Add(Me.MainTabs)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Name = "LicenseForm"
+        Me.Text = "常時有効"
+        Me.LicensePage.ResumeLayout(False)
+        Me.LicensePage.PerformLayout()
+        Me.MainTabs.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents LicensePage As System.Windows.Forms.TabPage
+    Friend WithEvents InfoLabel As System.Windows.Forms.Label
+    Friend WithEvents ClearButton As System.Windows.Forms.Button
+    Friend WithEvents SaveButton As System.Windows.Forms.Button
+    Friend WithEvents KeyTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents KeyLabel As System.Windows.Forms.Label
+    Friend WithEvents MainTabs As System.Windows.Forms.TabControl
+End Class

@@ -1,0 +1,49 @@
+Option Strict On
+Option Explicit On
+
+
+<Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), _
+ Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
+ Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+Friend Module Resources2
+
+    Private resourceMan As Global.System.Resources.ResourceManager
+
+    Private resourceCulture As Global.System.Globalization.CultureInfo
+
+    '<summary>
+    '  Returns the cached ResourceManager instance used by this class.
+    '</summary>
+    Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+        Get
+            If Object.ReferenceEquals(resourceMan, Nothing) Then
+                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("ExcelAddIn1.Resources", GetType(Resources2).Assembly)
+                resourceMan = temp
+            End If
+            Return resourceMan
+        End Get
+    End Property
+
+    '<summary>
+    '  Overrides the current thread's CurrentUICulture property for all
+    '  resource lookups using this strongly typed resource class.
+    '</summary>
+    Friend Property Culture() As Global.System.Globalization.CultureInfo
+        Get
+            Return resourceCulture
+        End Get
+        Set
+            resourceCulture = value
+        End Set
+    End Property
+
+    '<summary>
+    '  Looks up a localized resource of type System.Drawing.Icon similar to (Icon).
+    '</summary>
+    Friend ReadOnly Property Icon() As System.Drawing.Icon
+        Get
+            Dim obj As Object = ResourceManager.GetObject("work", resourceCulture)
+            Return CType(obj, System.Drawing.Icon)
+        End Get
+    End Property
+End Module
