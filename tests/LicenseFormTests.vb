@@ -4,7 +4,9 @@ Public Class LicenseFormTests
 
     ' Mono reads MONO_REGISTRY_PATH once, when the registry is first touched: the tests keep to a
     ' fresh store of their own, never the machine's.
-    Private Shared ReadOnly store As String = NewStore()
+    Shared Sub New()
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", NewStore())
+    End Sub
 
     Private ReadOnly key As RegistryKey
 
@@ -17,7 +19,6 @@ Public Class LicenseFormTests
     Private Shared Function NewStore() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(Path.Combine(folder, "LocalMachine", "software", "wow6432node", "licensemanager"))
-        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", folder)
         Return folder
     End Function
 
