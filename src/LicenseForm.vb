@@ -19,6 +19,7 @@ Public NotInheritable Class LicenseForm
         Dim value As Object = Nothing
         ' With no key or no LicenseKey value, the text box stays empty.
         If key IsNot Nothing Then value = key.GetValue("LicenseKey")
+        If key IsNot Nothing Then key.Close()
         If value IsNot Nothing Then
             Me.KeyTextBox.Text = value.ToString()
         End If
@@ -26,14 +27,16 @@ Public NotInheritable Class LicenseForm
 
     ''' <summary>
     ''' On 64-bit Windows the key is read under Wow6432Node, the 32-bit view of HKLM; OpenSubKey
-    ''' returns Nothing when the subkey is absent.
+    ''' returns Nothing when the subkey is absent, which is then created when the key is opened for writing.
     ''' </summary>
     Private Shared Function OpenRegistryKey(ByVal writable As Boolean) As RegistryKey
         Dim key As RegistryKey = Nothing
         If System.Environment.Is64BitOperatingSystem Then
             key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\LicenseManager", writable)
+            If key Is Nothing AndAlso writable Then key = Registry.LocalMachine.CreateSubKey("SOFTWARE\Wow6432Node\LicenseManager")
         Else
             key = Registry.LocalMachine.OpenSubKey("SOFTWARE\LicenseManager", writable)
+            If key Is Nothing AndAlso writable Then key = Registry.LocalMachine.CreateSubKey("SOFTWARE\LicenseManager")
         End If
         Return key
     End Function

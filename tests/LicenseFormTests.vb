@@ -11,7 +11,7 @@ Public Class LicenseFormTests
     Private ReadOnly key As RegistryKey
 
     Public Sub New()
-        key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\LicenseManager", True)
+        key = Registry.LocalMachine.CreateSubKey("SOFTWARE\Wow6432Node\LicenseManager")
         key.DeleteValue("LicenseKey", False)
     End Sub
 
@@ -86,6 +86,10 @@ Public Class LicenseFormTests
             form.KeyTextBox.Text = "ABC-123"
             Assert.Equal("レジストリを設定しました", ClickForMessage(form.SaveButton))
             Assert.Equal("ABC-123", key.GetValue("LicenseKey"))
+            ' Without the LicenseManager key, saving makes it.
+            Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Wow6432Node\LicenseManager")
+            Assert.Equal("レジストリを設定しました", ClickForMessage(form.SaveButton))
+            Assert.Equal("ABC-123", Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\LicenseManager").GetValue("LicenseKey"))
         End Using
     End Sub
 
