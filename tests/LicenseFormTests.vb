@@ -15,11 +15,9 @@ Public Class LicenseFormTests
         key.DeleteValue("LicenseKey", False)
     End Sub
 
-    ''' <summary>A registry store holding the LicenseManager key that the installer makes on Windows.</summary>
+    ''' <summary>A fresh registry store, which Mono makes when it is first written.</summary>
     Private Shared Function NewStore() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(Path.Combine(folder, "LocalMachine", "software", "wow6432node", "licensemanager"))
-        Return folder
+        Return Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     End Function
 
     ''' <summary>Clicks the button, then closes the message box that it shows and returns its caption.</summary>
