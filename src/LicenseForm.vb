@@ -42,8 +42,6 @@ Public NotInheritable Class LicenseForm
     End Function
 
     Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
-        Dim clickedButton As Button = CType(sender, Button)
-
         ' Only an exactly empty box is rejected; spaces still get saved.
         If (String.Empty.Equals(Me.KeyTextBox.Text)) Then
             System.Windows.Forms.MessageBox.Show("キーを入力してください", "未入力", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
