@@ -37,7 +37,7 @@ Partial Class LicenseForm
         'CancelButton
         '
         Me.CancelButton.Location = New System.Drawing.Point(230, 220)
-        Me.CancelButton.Name = "OK"
+        Me.CancelButton.Name = "CancelButton"
         Me.CancelButton.Size = New System.Drawing.Size(144, 30)
         Me.CancelButton.TabIndex = 1
         Me.CancelButton.Text = "閉じる"
@@ -51,7 +51,7 @@ Partial Class LicenseForm
         Me.LicensePage.Controls.Add(Me.KeyTextBox)
         Me.LicensePage.Controls.Add(Me.KeyLabel)
         Me.LicensePage.Location = New System.Drawing.Point(4, 22)
-        Me.LicensePage.Name = "u66e6u65b9u9762"
+        Me.LicensePage.Name = "LicensePage"
         Me.LicensePage.Padding = New System.Windows.Forms.Padding(3)
         Me.LicensePage.Size = New System.Drawing.Size(365, 175)
         Me.LicensePage.TabIndex = 0
@@ -63,7 +63,7 @@ Partial Class LicenseForm
         Me.InfoLabel.BackColor = Global.System.Drawing.SystemColors.Info
         Me.InfoLabel.BorderStyle = Global.System.Windows.Forms.BorderStyle.FixedSingle
         Me.InfoLabel.Location = New System.Drawing.Point(6, 71)
-        Me.InfoLabel.Name = "u5099u8003u60c5u5831"
+        Me.InfoLabel.Name = "InfoLabel"
         Me.InfoLabel.Padding = New Global.System.Windows.Forms.Padding(2)
         Me.InfoLabel.Size = New System.Drawing.Size(351, 55)
         Me.InfoLabel.TabIndex = 4
@@ -72,7 +72,7 @@ Partial Class LicenseForm
         'ClearButton
         '
         Me.ClearButton.Location = New System.Drawing.Point(55, 139)
-        Me.ClearButton.Name = "u30c7u30d5u30a9u30ebu30c8u306bu623bu3059"
+        Me.ClearButton.Name = "ClearButton"
         Me.ClearButton.Size = New System.Drawing.Size(146, 30)
         Me.ClearButton.TabIndex = 3
         Me.ClearButton.Text = "設定を削除する"
@@ -81,7 +81,7 @@ Partial Class LicenseForm
         'SaveButton
         '
         Me.SaveButton.Location = New System.Drawing.Point(213, 139)
-        Me.SaveButton.Name = "u30d5u30a9u30ebu30c0u30e83"
+        Me.SaveButton.Name = "SaveButton"
         Me.SaveButton.Size = New System.Drawing.Size(146, 30)
         Me.SaveButton.TabIndex = 2
         Me.SaveButton.Text = "設定する(&S)"
@@ -90,7 +90,7 @@ Partial Class LicenseForm
         'KeyTextBox
         '
         Me.KeyTextBox.Location = New System.Drawing.Point(6, 45)
-        Me.KeyTextBox.Name = "u30c6u30adu30b9u30c8u30dcu30c3u30af"
+        Me.KeyTextBox.Name = "KeyTextBox"
         Me.KeyTextBox.Size = New System.Drawing.Size(351, 19)
         Me.KeyTextBox.TabIndex = 1
         '
@@ -98,7 +98,7 @@ Partial Class LicenseForm
         '
         Me.KeyLabel.AutoSize = True
         Me.KeyLabel.Location = New System.Drawing.Point(6, 30)
-        Me.KeyLabel.Name = "u30e9u30d9u30eb2"
+        Me.KeyLabel.Name = "KeyLabel"
         Me.KeyLabel.Size = New System.Drawing.Size(70, 12)
         Me.KeyLabel.TabIndex = 0
         Me.KeyLabel.Text = "ライセンスキー"
@@ -107,7 +107,7 @@ Partial Class LicenseForm
         '
         Me.MainTabs.Controls.Add(Me.LicensePage)
         Me.MainTabs.Location = New System.Drawing.Point(13, 13)
-        Me.MainTabs.Name = "u30bfu30d6u30b3u30f3u30c8u30edu30fcu30eb1"
+        Me.MainTabs.Name = "MainTabs"
         Me.MainTabs.SelectedIndex = 0
         Me.MainTabs.Size = New System.Drawing.Size(373, 201)
         Me.MainTabs.TabIndex = 0
