@@ -22,7 +22,7 @@ Partial Class LicenseForm
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.CancelButton = New System.Windows.Forms.Button()
+        Me.CloseButton = New System.Windows.Forms.Button()
         Me.LicensePage = New System.Windows.Forms.TabPage()
         Me.InfoLabel = New System.Windows.Forms.Label()
         Me.ClearButton = New System.Windows.Forms.Button()
@@ -34,14 +34,14 @@ Partial Class LicenseForm
         Me.MainTabs.SuspendLayout()
         Me.SuspendLayout()
         '
-        'CancelButton
+        'CloseButton
         '
-        Me.CancelButton.Location = New System.Drawing.Point(230, 220)
-        Me.CancelButton.Name = "CancelButton"
-        Me.CancelButton.Size = New System.Drawing.Size(144, 30)
-        Me.CancelButton.TabIndex = 1
-        Me.CancelButton.Text = "閉じる"
-        Me.CancelButton.UseVisualStyleBackColor = True
+        Me.CloseButton.Location = New System.Drawing.Point(230, 220)
+        Me.CloseButton.Name = "CloseButton"
+        Me.CloseButton.Size = New System.Drawing.Size(144, 30)
+        Me.CloseButton.TabIndex = 1
+        Me.CloseButton.Text = "閉じる"
+        Me.CloseButton.UseVisualStyleBackColor = True
         '
         'LicensePage
         '
@@ -117,7 +117,7 @@ Partial Class LicenseForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(398, 262)
-        Me.Controls.Add(Me.CancelButton)
+        Me.Controls.Add(Me.CloseButton)
         Me.Controls.Add(Me.MainTabs)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Name = "LicenseForm"
@@ -128,7 +128,7 @@ Partial Class LicenseForm
         Me.ResumeLayout(False)
 
     End Sub
-    Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents CloseButton As System.Windows.Forms.Button
     Friend WithEvents LicensePage As System.Windows.Forms.TabPage
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
     Friend WithEvents ClearButton As System.Windows.Forms.Button

@@ -61,7 +61,7 @@ Public NotInheritable Class LicenseForm
         System.Windows.Forms.MessageBox.Show("レジストリを設定しました", "レジストリを設定しました", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
     End Sub
 
-    Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
+    Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CloseButton.Click
         Me.Close()
     End Sub
 End Class

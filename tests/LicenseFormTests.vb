@@ -110,7 +110,7 @@ Public Class LicenseFormTests
             AddHandler timer.Tick, Sub()
                                        timer.Stop()
                                        Dim form As LicenseForm = DirectCast(Application.OpenForms(0), LicenseForm)
-                                       form.CancelButton.PerformClick()
+                                       form.CloseButton.PerformClick()
                                        closed = form.IsDisposed
                                        ' Ends the run when the click did not, so that the test fails rather than hangs.
                                        If Not closed Then Application.ExitThread()
