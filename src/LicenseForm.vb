@@ -13,7 +13,7 @@ Public NotInheritable Class LicenseForm
     End Sub
 
     Private Sub LicenseForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Me.Icon = Resources2.Icon
+        Me.Icon = Resources.Icon
 
         Dim key As RegistryKey = OpenRegistryKey(False)
         Dim value As Object = Nothing
